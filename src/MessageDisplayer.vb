@@ -14,6 +14,10 @@ Friend Class MessageDisplayer
     Private Sub Class_Terminate_Renamed()
         MsgBox("类终止")
     End Sub
+    Protected Overrides Sub Finalize()
+        Class_Terminate_Renamed()
+        MyBase.Finalize()
+    End Sub
     Public Sub ShowMessage(ByRef str_Renamed As String)
         MsgBox(str_Renamed)
     End Sub

@@ -17,7 +17,7 @@ Public Class CommandTests
     End Sub
 
     <TestMethod>
-    Public Sub MyRoutineWritesOnTheCommandLine()
+    Public Sub MyRoutinePrompts()
         Dim output As New IO.StringWriter
         Console.SetOut(output)
         Run("MyRoutine")
@@ -25,9 +25,11 @@ Public Class CommandTests
     End Sub
 
     <TestMethod>
-    Public Sub StartHereShowsEachMessageBox()
+    Public Sub StartHereShowsThreeBoxes()
         AddHandler Application.Idle, AddressOf CloseBoxes
         Run("starthere")
-        Assert.AreEqual(2, boxes)
+        GC.Collect()
+        GC.WaitForPendingFinalizers()
+        Assert.AreEqual(3, boxes)
     End Sub
 End Class
