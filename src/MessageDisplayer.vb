@@ -1,7 +1,7 @@
 Option Explicit On
 
 Friend Class MessageDisplayer
-    Private Sub Class_Initialize_Renamed()
+    Private Sub Class_Initialize()
         MsgBox("类初始化")
     End Sub
     ''' <summary>
@@ -9,16 +9,16 @@ Friend Class MessageDisplayer
     ''' </summary>
     Public Sub New()
         MyBase.New()
-        Class_Initialize_Renamed()
+        Class_Initialize()
     End Sub
-    Private Sub Class_Terminate_Renamed()
+    Private Sub Class_Terminate()
         MsgBox("类终止")
     End Sub
     Protected Overrides Sub Finalize()
-        Class_Terminate_Renamed()
+        Class_Terminate()
         MyBase.Finalize()
     End Sub
-    Public Sub ShowMessage(ByRef str_Renamed As String)
-        MsgBox(str_Renamed)
+    Public Sub ShowMessage(ByRef message As String)
+        MsgBox(message)
     End Sub
 End Class
